@@ -35,7 +35,6 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartOpensForm1()
-        NewTree(True)
         Dim opened As Form = Nothing
         Dim closeIt As EventHandler = Sub(s, e)
                                           If opened Is Nothing AndAlso Application.OpenForms.Count > 0 Then
