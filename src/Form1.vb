@@ -27,7 +27,6 @@ Public Class Form1
 
 
         Dim MyDir As DirectoryInfo
-        Dim E As Exception
 
         Try
             ' The path is added before its children are read, so an access error message appears
@@ -41,10 +40,9 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            E = ex
             ' Catching inside each call loses only this folder's subtree; the caller's loop goes
             ' on with the next sibling.
-            Status = Status & E.Message & vbCrLf
+            Status = Status & ex.Message & vbCrLf
         End Try
 
 
